@@ -1,0 +1,326 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class glados_chapter2
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button14 = New System.Windows.Forms.Button()
+        Me.Button7 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Button6 = New System.Windows.Forms.Button()
+        Me.Button8 = New System.Windows.Forms.Button()
+        Me.Button9 = New System.Windows.Forms.Button()
+        Me.Button10 = New System.Windows.Forms.Button()
+        Me.Button11 = New System.Windows.Forms.Button()
+        Me.Button12 = New System.Windows.Forms.Button()
+        Me.Button13 = New System.Windows.Forms.Button()
+        Me.Button15 = New System.Windows.Forms.Button()
+        Me.Button16 = New System.Windows.Forms.Button()
+        Me.Button17 = New System.Windows.Forms.Button()
+        Me.Button18 = New System.Windows.Forms.Button()
+        Me.Button19 = New System.Windows.Forms.Button()
+        Me.Button20 = New System.Windows.Forms.Button()
+        Me.Button21 = New System.Windows.Forms.Button()
+        Me.Button22 = New System.Windows.Forms.Button()
+        Me.Button23 = New System.Windows.Forms.Button()
+        Me.Button24 = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(12, 12)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(223, 23)
+        Me.Button2.TabIndex = 1
+        Me.Button2.Text = "Chamber1 1"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Button14
+        '
+        Me.Button14.Location = New System.Drawing.Point(12, 243)
+        Me.Button14.Name = "Button14"
+        Me.Button14.Size = New System.Drawing.Size(223, 23)
+        Me.Button14.TabIndex = 16
+        Me.Button14.Text = "Stop current sound..."
+        Me.Button14.UseVisualStyleBackColor = True
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(12, 272)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Size = New System.Drawing.Size(223, 23)
+        Me.Button7.TabIndex = 15
+        Me.Button7.Text = "Close"
+        Me.Button7.UseVisualStyleBackColor = True
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(12, 41)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(223, 23)
+        Me.Button1.TabIndex = 17
+        Me.Button1.Text = "Chamber1 2"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(12, 70)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(223, 23)
+        Me.Button3.TabIndex = 18
+        Me.Button3.Text = "Chamber1 3"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(12, 99)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(223, 23)
+        Me.Button4.TabIndex = 19
+        Me.Button4.Text = "Chamber1 4"
+        Me.Button4.UseVisualStyleBackColor = True
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(12, 127)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(223, 23)
+        Me.Button5.TabIndex = 20
+        Me.Button5.Text = "Chamber2 1"
+        Me.Button5.UseVisualStyleBackColor = True
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(12, 156)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Size = New System.Drawing.Size(223, 23)
+        Me.Button6.TabIndex = 21
+        Me.Button6.Text = "Chamber2 2"
+        Me.Button6.UseVisualStyleBackColor = True
+        '
+        'Button8
+        '
+        Me.Button8.Location = New System.Drawing.Point(12, 185)
+        Me.Button8.Name = "Button8"
+        Me.Button8.Size = New System.Drawing.Size(223, 23)
+        Me.Button8.TabIndex = 22
+        Me.Button8.Text = "Chamber2 3"
+        Me.Button8.UseVisualStyleBackColor = True
+        '
+        'Button9
+        '
+        Me.Button9.Location = New System.Drawing.Point(241, 12)
+        Me.Button9.Name = "Button9"
+        Me.Button9.Size = New System.Drawing.Size(223, 23)
+        Me.Button9.TabIndex = 23
+        Me.Button9.Text = "Chamber3 1"
+        Me.Button9.UseVisualStyleBackColor = True
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(241, 41)
+        Me.Button10.Name = "Button10"
+        Me.Button10.Size = New System.Drawing.Size(223, 23)
+        Me.Button10.TabIndex = 24
+        Me.Button10.Text = "Chamber3 2"
+        Me.Button10.UseVisualStyleBackColor = True
+        '
+        'Button11
+        '
+        Me.Button11.Location = New System.Drawing.Point(241, 70)
+        Me.Button11.Name = "Button11"
+        Me.Button11.Size = New System.Drawing.Size(223, 23)
+        Me.Button11.TabIndex = 25
+        Me.Button11.Text = "Chamber3 3"
+        Me.Button11.UseVisualStyleBackColor = True
+        '
+        'Button12
+        '
+        Me.Button12.Location = New System.Drawing.Point(241, 185)
+        Me.Button12.Name = "Button12"
+        Me.Button12.Size = New System.Drawing.Size(223, 23)
+        Me.Button12.TabIndex = 29
+        Me.Button12.Text = "Chamber4 4"
+        Me.Button12.UseVisualStyleBackColor = True
+        '
+        'Button13
+        '
+        Me.Button13.Location = New System.Drawing.Point(241, 156)
+        Me.Button13.Name = "Button13"
+        Me.Button13.Size = New System.Drawing.Size(223, 23)
+        Me.Button13.TabIndex = 28
+        Me.Button13.Text = "Chamber4 3"
+        Me.Button13.UseVisualStyleBackColor = True
+        '
+        'Button15
+        '
+        Me.Button15.Location = New System.Drawing.Point(241, 127)
+        Me.Button15.Name = "Button15"
+        Me.Button15.Size = New System.Drawing.Size(223, 23)
+        Me.Button15.TabIndex = 27
+        Me.Button15.Text = "Chamber4 2"
+        Me.Button15.UseVisualStyleBackColor = True
+        '
+        'Button16
+        '
+        Me.Button16.Location = New System.Drawing.Point(241, 99)
+        Me.Button16.Name = "Button16"
+        Me.Button16.Size = New System.Drawing.Size(223, 23)
+        Me.Button16.TabIndex = 26
+        Me.Button16.Text = "Chamber4 1"
+        Me.Button16.UseVisualStyleBackColor = True
+        '
+        'Button17
+        '
+        Me.Button17.Location = New System.Drawing.Point(470, 41)
+        Me.Button17.Name = "Button17"
+        Me.Button17.Size = New System.Drawing.Size(223, 23)
+        Me.Button17.TabIndex = 31
+        Me.Button17.Text = "Chamber5 2"
+        Me.Button17.UseVisualStyleBackColor = True
+        '
+        'Button18
+        '
+        Me.Button18.Location = New System.Drawing.Point(470, 12)
+        Me.Button18.Name = "Button18"
+        Me.Button18.Size = New System.Drawing.Size(223, 23)
+        Me.Button18.TabIndex = 30
+        Me.Button18.Text = "Chamber5 1"
+        Me.Button18.UseVisualStyleBackColor = True
+        '
+        'Button19
+        '
+        Me.Button19.Location = New System.Drawing.Point(470, 185)
+        Me.Button19.Name = "Button19"
+        Me.Button19.Size = New System.Drawing.Size(223, 23)
+        Me.Button19.TabIndex = 36
+        Me.Button19.Text = "Chamber6 4"
+        Me.Button19.UseVisualStyleBackColor = True
+        '
+        'Button20
+        '
+        Me.Button20.Location = New System.Drawing.Point(470, 156)
+        Me.Button20.Name = "Button20"
+        Me.Button20.Size = New System.Drawing.Size(223, 23)
+        Me.Button20.TabIndex = 35
+        Me.Button20.Text = "Chamber6 3"
+        Me.Button20.UseVisualStyleBackColor = True
+        '
+        'Button21
+        '
+        Me.Button21.Location = New System.Drawing.Point(470, 127)
+        Me.Button21.Name = "Button21"
+        Me.Button21.Size = New System.Drawing.Size(223, 23)
+        Me.Button21.TabIndex = 34
+        Me.Button21.Text = "Chamber6 2"
+        Me.Button21.UseVisualStyleBackColor = True
+        '
+        'Button22
+        '
+        Me.Button22.Location = New System.Drawing.Point(470, 99)
+        Me.Button22.Name = "Button22"
+        Me.Button22.Size = New System.Drawing.Size(223, 23)
+        Me.Button22.TabIndex = 33
+        Me.Button22.Text = "Chamber6 1"
+        Me.Button22.UseVisualStyleBackColor = True
+        '
+        'Button23
+        '
+        Me.Button23.Location = New System.Drawing.Point(470, 70)
+        Me.Button23.Name = "Button23"
+        Me.Button23.Size = New System.Drawing.Size(223, 23)
+        Me.Button23.TabIndex = 32
+        Me.Button23.Text = "Chamber3 3"
+        Me.Button23.UseVisualStyleBackColor = True
+        '
+        'Button24
+        '
+        Me.Button24.Location = New System.Drawing.Point(550, 243)
+        Me.Button24.Name = "Button24"
+        Me.Button24.Size = New System.Drawing.Size(223, 23)
+        Me.Button24.TabIndex = 37
+        Me.Button24.Text = "More..."
+        Me.Button24.UseVisualStyleBackColor = True
+        '
+        'glados_chapter2
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(785, 301)
+        Me.Controls.Add(Me.Button24)
+        Me.Controls.Add(Me.Button19)
+        Me.Controls.Add(Me.Button20)
+        Me.Controls.Add(Me.Button21)
+        Me.Controls.Add(Me.Button22)
+        Me.Controls.Add(Me.Button23)
+        Me.Controls.Add(Me.Button17)
+        Me.Controls.Add(Me.Button18)
+        Me.Controls.Add(Me.Button12)
+        Me.Controls.Add(Me.Button13)
+        Me.Controls.Add(Me.Button15)
+        Me.Controls.Add(Me.Button16)
+        Me.Controls.Add(Me.Button11)
+        Me.Controls.Add(Me.Button10)
+        Me.Controls.Add(Me.Button9)
+        Me.Controls.Add(Me.Button8)
+        Me.Controls.Add(Me.Button6)
+        Me.Controls.Add(Me.Button5)
+        Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Button14)
+        Me.Controls.Add(Me.Button7)
+        Me.Controls.Add(Me.Button2)
+        Me.Name = "glados_chapter2"
+        Me.Text = "GLaDOS - Chapter 2"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button14 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button9 As Button
+    Friend WithEvents Button10 As Button
+    Friend WithEvents Button11 As Button
+    Friend WithEvents Button12 As Button
+    Friend WithEvents Button13 As Button
+    Friend WithEvents Button15 As Button
+    Friend WithEvents Button16 As Button
+    Friend WithEvents Button17 As Button
+    Friend WithEvents Button18 As Button
+    Friend WithEvents Button19 As Button
+    Friend WithEvents Button20 As Button
+    Friend WithEvents Button21 As Button
+    Friend WithEvents Button22 As Button
+    Friend WithEvents Button23 As Button
+    Friend WithEvents Button24 As Button
+End Class
