@@ -103,9 +103,10 @@ Public Class JobsTests
             Dim expected = Application.StartupPath & "\lines\glados\chapter_" & chapter & "\" & scene & "\" &
                 (firstPrefix + i) & "_" & scene & "_" & label(1) & If(last, "_last", "") & ".wav"
             lines(i).PerformClick()
-            Assert.Equal(expected, PlayerOf().SoundLocation)
+            Dim player = PlayerOf()
+            Assert.Equal(expected, player.SoundLocation)
             Assert.True(File.Exists(expected.Replace("\"c, Path.DirectorySeparatorChar)), expected & " does not ship")
-            Assert.True(Started(PlayerOf()), expected & " does not play")
+            Assert.True(Started(player), expected & " does not play")
         Next
         Click(page, "Stop current sound...")
     End Sub
